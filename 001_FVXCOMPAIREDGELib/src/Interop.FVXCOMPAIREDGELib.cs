@@ -1,0 +1,283 @@
+namespace FVXCOMPAIREDGELib
+{
+    using System;
+    using System.Runtime.CompilerServices;
+    using System.Runtime.InteropServices;
+
+    /// <summary>
+    /// _IFvxPairEdgePropEvents_SinkHelper に関するクラスです。
+    /// </summary>
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
+    [ClassInterface(ClassInterfaceType.None)]
+    public sealed class _IFvxPairEdgePropEvents_SinkHelper : _IFvxPairEdgePropEvents
+    {
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        public int m_dwCookie;
+
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        internal _IFvxPairEdgePropEvents_SinkHelper()
+        {
+            // Holds the cookie returned when this sink is advised on a connection point. Zero
+            // marks a sink that has not been advised yet.
+            m_dwCookie = 0;
+        }
+    }
+
+    /// <summary>
+    /// _IFvxPairEdgePropEvents_EventProvider に関するクラスです。
+    /// </summary>
+    internal sealed class _IFvxPairEdgePropEvents_EventProvider : _IFvxPairEdgePropEvents_Event, IDisposable
+    {
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
+
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        private System.Collections.ArrayList m_aEventSinkHelpers;
+
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
+
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        private void Init()
+        {
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
+            // Guid(byte[]) reads the first three fields little-endian, so these sixteen bytes must
+            // keep this exact order or FindConnectionPoint will ask for a different outgoing
+            // interface than the one this provider serves.
+            System.Guid tmpGUID = new System.Guid(new byte[] { 136, 192, 39, 245, 43, 21, 78, 70, 170, 67, 252, 194, 137, 59, 117, 148 });
+            // A failing HRESULT from the container comes back as a COMException. Init then stops
+            // here, leaving m_ConnectionPoint and m_aEventSinkHelpers null.
+            m_ConnectionPointContainer.FindConnectionPoint(ref tmpGUID, out pCP);
+            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)pCP;
+            // The sink list is created only after the lookup succeeds, so a null list means the
+            // connection point was never found.
+            m_aEventSinkHelpers = new System.Collections.ArrayList();
+        }
+
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        public _IFvxPairEdgePropEvents_EventProvider(Object pContainer)
+        {
+            // The constructor only stores the container; the connection point lookup waits until
+            // Init runs. The cast throws InvalidCastException if pContainer does not implement
+            // IConnectionPointContainer.
+            m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)pContainer;
+        }
+
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        public void Dispose()
+        {
+            // Dispose runs the same cleanup as finalization and then suppresses the finalizer.
+            // This keeps that cleanup from running a second time on the GC thread.
+            Finalize();
+            System.GC.SuppressFinalize(this);
+        }
+    }
+
+    /// <summary>
+    /// _IFvxPairEdgeEvents_SinkHelper に関するクラスです。
+    /// </summary>
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
+    [ClassInterface(ClassInterfaceType.None)]
+    public sealed class _IFvxPairEdgeEvents_SinkHelper : _IFvxPairEdgeEvents
+    {
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        public int m_dwCookie;
+
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        internal _IFvxPairEdgeEvents_SinkHelper()
+        {
+            // Zero until Advise returns a cookie for this sink.
+            m_dwCookie = 0;
+        }
+    }
+
+    /// <summary>
+    /// _IFvxPairEdgeEvents_EventProvider に関するクラスです。
+    /// </summary>
+    internal sealed class _IFvxPairEdgeEvents_EventProvider : _IFvxPairEdgeEvents_Event, IDisposable
+    {
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
+
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        private System.Collections.ArrayList m_aEventSinkHelpers;
+
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
+
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        private void Init()
+        {
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
+            // This sixteen-byte GUID is unrelated to the one in the property-events provider. The
+            // two event interfaces use separate connection points, so the arrays must not be
+            // swapped.
+            System.Guid tmpGUID = new System.Guid(new byte[] { 14, 110, 75, 233, 123, 14, 204, 70, 143, 255, 93, 172, 163, 192, 82, 245 });
+            // Same failure rule as the property-events provider: a failing HRESULT throws here and
+            // leaves both fields null.
+            m_ConnectionPointContainer.FindConnectionPoint(ref tmpGUID, out pCP);
+            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)pCP;
+            // The sink list is created only after a successful lookup.
+            m_aEventSinkHelpers = new System.Collections.ArrayList();
+        }
+
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        public _IFvxPairEdgeEvents_EventProvider(Object pContainer)
+        {
+            // Only the container is stored here; the lookup runs in Init. A non-container object
+            // fails at this cast.
+            m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)pContainer;
+        }
+
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        public void Dispose()
+        {
+            // Cleanup runs once here, and the finalizer is then suppressed so it is not repeated.
+            Finalize();
+            System.GC.SuppressFinalize(this);
+        }
+    }
+    /// <summary>
+    /// FvxPairEdgeClass クラスが実装するインターフェイスです。
+    /// </summary>
+    [ComImport, Guid("A93FA4A0-73E4-415B-A498-FB016CE71F22"), TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
+    public interface IFvxPairEdge
+    {
+        /// <summary>
+        /// IFvxPairEdge のメソッドです。
+        /// </summary>
+        [DispId(10), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        void GetErrReport(out int ErrRep);
+
+        /// <summary>
+        /// IFvxPairEdge のメソッドです。
+        /// </summary>
+        [DispId(11), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        void ShowPropertyPage();
+
+        /// <summary>
+        /// IFvxPairEdge のメソッドです。
+        /// </summary>
+        [DispId(12), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        void Execute([In, MarshalAs(UnmanagedType.IUnknown)] object pIFvxImage, [In, MarshalAs(UnmanagedType.IUnknown)] object pIFigure, out int npCount);
+
+        /// <summary>
+        /// IFvxPairEdge のメソッドです。
+        /// </summary>
+        [DispId(13), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        void GetResult([In] int nIndexNo, [In, MarshalAs(UnmanagedType.IUnknown)] object pIFvResult);
+
+        /// <summary>
+        /// IFvxPairEdge のメソッドです。
+        /// </summary>
+        [DispId(-552), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        void AboutBox();
+    }
+
+    /// <summary>
+    /// FvxPairEdge コインクリエイタブル クラスです。
+    /// </summary>
+    [ComSourceInterfaces("FVXCOMPAIREDGELib._IFvxPairEdgeEvents\0\0"), Guid("580CFE8A-9D1E-4EE8-A3E8-312318F19838"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate)]
+    [ComImport]
+    public class FvxPairEdgeClass : IFvxPairEdge, FvxPairEdge, _IFvxPairEdgeEvents_Event
+    {
+        /// <summary>
+        /// FvxPairEdge からオーバーライドしました。
+        /// </summary>
+        [DispId(10), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void GetErrReport(out int ErrRep);
+
+        /// <summary>
+        /// FvxPairEdge からオーバーライドしました。
+        /// </summary>
+        [DispId(11), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void ShowPropertyPage();
+
+        /// <summary>
+        /// FvxPairEdge からオーバーライドしました。
+        /// </summary>
+        [DispId(12), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void Execute([In, MarshalAs(UnmanagedType.IUnknown)] object pIFvxImage, [In, MarshalAs(UnmanagedType.IUnknown)] object pIFigure, out int npCount);
+
+        /// <summary>
+        /// FvxPairEdge からオーバーライドしました。
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(13)]
+        public virtual extern void GetResult([In] int nIndexNo, [In, MarshalAs(UnmanagedType.IUnknown)] object pIFvResult);
+
+        /// <summary>
+        /// FvxPairEdge からオーバーライドしました。
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime), DispId(-552)]
+        public virtual extern void AboutBox();
+    }
+
+    // 列挙型
+
+    /// <summary>
+    /// FvxPairEdge の PAIREDGE_COLOR_TYPE 列挙型です。
+    /// </summary>
+    public enum PAIREDGE_COLOR_TYPE : int
+    {
+        /// <summary>
+        /// The component receives these values as plain ints, so each number must match the
+        /// component's own constant. Renumbering them changes which colour is searched.
+        /// </summary>
+        PAIREDGE_BLACK = 0,
+        PAIREDGE_WHITE = 1,
+    }
+    /// <summary>
+    /// FvxPairEdge の PAIREDGE_DIRECTION 列挙型です。
+    /// </summary>
+    public enum PAIREDGE_DIRECTION : int
+    {
+        /// <summary>
+        /// Passed as an int to the component, so 0 and 1 must stay as they are.
+        /// </summary>
+        PAIREDGE_HORIZONTAL = 0,
+        PAIREDGE_VERTICAL = 1,
+    }
+    /// <summary>
+    /// FvxPairEdge の START_POSITION_TYPE 列挙型です。
+    /// </summary>
+    public enum START_POSITION_TYPE : int
+    {
+        /// <summary>
+        /// Passed as an int; the numeric values, not the names, are what the component reads.
+        /// </summary>
+        FROM_START = 0,
+        FROM_END = 1,
+    }
+}
