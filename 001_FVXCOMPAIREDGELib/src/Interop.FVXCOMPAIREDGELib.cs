@@ -87,6 +87,24 @@ namespace FVXCOMPAIREDGELib
             Finalize();
             System.GC.SuppressFinalize(this);
         }
+
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        public void Finalize()
+        {
+            // Init never ran, or its lookup failed: there is nothing to unadvise or release.
+            if (m_ConnectionPoint == null)
+            {
+                return;
+            }
+            foreach (_IFvxPairEdgePropEvents_SinkHelper sink in m_aEventSinkHelpers)
+            {
+                m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+            }
+            Marshal.ReleaseComObject(m_ConnectionPoint);
+            m_ConnectionPoint = null;
+        }
     }
 
     /// <summary>
@@ -168,6 +186,24 @@ namespace FVXCOMPAIREDGELib
             Finalize();
             System.GC.SuppressFinalize(this);
         }
+
+        /// <summary>
+        /// システムが使用します。
+        /// </summary>
+        public void Finalize()
+        {
+            // Init never ran, or its lookup failed: there is nothing to unadvise or release.
+            if (m_ConnectionPoint == null)
+            {
+                return;
+            }
+            foreach (_IFvxPairEdgeEvents_SinkHelper sink in m_aEventSinkHelpers)
+            {
+                m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+            }
+            Marshal.ReleaseComObject(m_ConnectionPoint);
+            m_ConnectionPoint = null;
+        }
     }
     /// <summary>
     /// FvxPairEdgeClass クラスが実装するインターフェイスです。
@@ -175,6 +211,42 @@ namespace FVXCOMPAIREDGELib
     [ComImport, Guid("A93FA4A0-73E4-415B-A498-FB016CE71F22"), TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     public interface IFvxPairEdge
     {
+        /// <summary>
+        /// IFvxPairEdge のプロパティです。
+        /// </summary>
+        [DispId(1)]
+        double Threshold { [DispId(1), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [DispId(1), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [param: In] set; }
+
+        /// <summary>
+        /// IFvxPairEdge のプロパティです。
+        /// </summary>
+        [DispId(2)]
+        int LineWidth { [DispId(2), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [DispId(2), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [param: In] set; }
+
+        /// <summary>
+        /// IFvxPairEdge のプロパティです。
+        /// </summary>
+        [DispId(4)]
+        START_POSITION_TYPE StartPosition { [DispId(4), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [DispId(4), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [param: In] set; }
+
+        /// <summary>
+        /// IFvxPairEdge のプロパティです。
+        /// </summary>
+        [DispId(5)]
+        int LineNum { [DispId(5), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [DispId(5), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [param: In] set; }
+
+        /// <summary>
+        /// IFvxPairEdge のプロパティです。
+        /// </summary>
+        [DispId(6)]
+        PAIREDGE_COLOR_TYPE Color { [DispId(6), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [DispId(6), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [param: In] set; }
+
+        /// <summary>
+        /// IFvxPairEdge のプロパティです。
+        /// </summary>
+        [DispId(7)]
+        PAIREDGE_DIRECTION BoxDirection { [DispId(7), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [DispId(7), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [param: In] set; }
+
         /// <summary>
         /// IFvxPairEdge のメソッドです。
         /// </summary>
@@ -207,12 +279,88 @@ namespace FVXCOMPAIREDGELib
     }
 
     /// <summary>
+    /// FvxPairEdge のイベント インターフェイスです。
+    /// </summary>
+    [ComImport, Guid("E94B6E0E-0E7B-46CC-8FFF-5DACA3C052F5"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
+    public interface _IFvxPairEdgeEvents
+    {
+    }
+
+    /// <summary>
+    /// FvxPairEdge のプロパティ イベント インターフェイスです。
+    /// </summary>
+    [ComImport, Guid("F527C088-152B-464E-AA43-FCC2893B7594"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
+    public interface _IFvxPairEdgePropEvents
+    {
+    }
+
+    /// <summary>
+    /// _IFvxPairEdgeEvents のイベントを公開するインターフェイスです。
+    /// </summary>
+    [ComEventInterface(typeof(_IFvxPairEdgeEvents), typeof(_IFvxPairEdgeEvents_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    public interface _IFvxPairEdgeEvents_Event
+    {
+    }
+
+    /// <summary>
+    /// _IFvxPairEdgePropEvents のイベントを公開するインターフェイスです。
+    /// </summary>
+    [ComEventInterface(typeof(_IFvxPairEdgePropEvents), typeof(_IFvxPairEdgePropEvents_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    public interface _IFvxPairEdgePropEvents_Event
+    {
+    }
+
+    /// <summary>
+    /// FvxPairEdgeClass のコクラス インターフェイスです。
+    /// </summary>
+    [ComImport, Guid("A93FA4A0-73E4-415B-A498-FB016CE71F22"), CoClass(typeof(FvxPairEdgeClass))]
+    public interface FvxPairEdge : IFvxPairEdge, _IFvxPairEdgeEvents_Event
+    {
+    }
+
+    /// <summary>
     /// FvxPairEdge コインクリエイタブル クラスです。
     /// </summary>
     [ComSourceInterfaces("FVXCOMPAIREDGELib._IFvxPairEdgeEvents\0\0"), Guid("580CFE8A-9D1E-4EE8-A3E8-312318F19838"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComImport]
     public class FvxPairEdgeClass : IFvxPairEdge, FvxPairEdge, _IFvxPairEdgeEvents_Event
     {
+        /// <summary>
+        /// IFvxPairEdge のプロパティです。
+        /// </summary>
+        [DispId(1)]
+        public virtual extern double Threshold { [DispId(1), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [DispId(1), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [param: In] set; }
+
+        /// <summary>
+        /// IFvxPairEdge のプロパティです。
+        /// </summary>
+        [DispId(2)]
+        public virtual extern int LineWidth { [DispId(2), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [DispId(2), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [param: In] set; }
+
+        /// <summary>
+        /// IFvxPairEdge のプロパティです。
+        /// </summary>
+        [DispId(4)]
+        public virtual extern START_POSITION_TYPE StartPosition { [DispId(4), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [DispId(4), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [param: In] set; }
+
+        /// <summary>
+        /// IFvxPairEdge のプロパティです。
+        /// </summary>
+        [DispId(5)]
+        public virtual extern int LineNum { [DispId(5), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [DispId(5), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [param: In] set; }
+
+        /// <summary>
+        /// IFvxPairEdge のプロパティです。
+        /// </summary>
+        [DispId(6)]
+        public virtual extern PAIREDGE_COLOR_TYPE Color { [DispId(6), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [DispId(6), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [param: In] set; }
+
+        /// <summary>
+        /// IFvxPairEdge のプロパティです。
+        /// </summary>
+        [DispId(7)]
+        public virtual extern PAIREDGE_DIRECTION BoxDirection { [DispId(7), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [DispId(7), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [param: In] set; }
+
         /// <summary>
         /// FvxPairEdge からオーバーライドしました。
         /// </summary>

@@ -1,0 +1,3 @@
+Public Class frmLicence
+
+End Class
