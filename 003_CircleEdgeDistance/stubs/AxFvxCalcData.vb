@@ -47,9 +47,7 @@ Namespace AxFVXCOMCALCDATALib
         End Sub
 
         Public Sub CalcCircle_GetResult(ByVal circle As FvCircle)
-            circle.x = m_Circle.x
-            circle.y = m_Circle.y
-            circle.radius = m_Circle.radius
+            circle.CopyFrom(m_Circle)
         End Sub
 
         ' Weighted algebraic fit of x^2 + y^2 + D x + E y + F = 0 about the points' mean, solved by

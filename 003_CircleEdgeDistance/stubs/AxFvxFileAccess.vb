@@ -36,12 +36,14 @@ Namespace AxFVXCOMFILEACCESSLib
             Dim intWidth As Integer = BitConverter.ToInt32(bytFile, 18)
             Dim intHeight As Integer = BitConverter.ToInt32(bytFile, 22)
             Dim intBitPerPixel As Integer = BitConverter.ToInt16(bytFile, 28)
+            Dim intCompression As Integer = BitConverter.ToInt32(bytFile, 30)
             Dim intColors As Integer = BitConverter.ToInt32(bytFile, 46)
             Dim bytGray(255) As Byte
             Dim blnGray As Boolean = intBitPerPixel <= 8
             Dim i As Integer
 
-            If bytFile(0) <> AscW("B"c) Or bytFile(1) <> AscW("M"c) Or BitConverter.ToInt32(bytFile, 30) <> 0 Then
+            ' Rows as they are stored: BI_RGB, or BI_BITFIELDS with its masks before the pixels.
+            If bytFile(0) <> AscW("B"c) Or bytFile(1) <> AscW("M"c) Or (intCompression <> 0 And intCompression <> 3) Then
                 Throw New System.IO.InvalidDataException("not an uncompressed BMP")
             End If
             If intColors = 0 Then intColors = 1 << intBitPerPixel

@@ -13,13 +13,11 @@ Namespace AxFVXCOMROILib
         Public ReadOnly Property CheckCircle As Integer
 
         Public Sub SetCircle(ByVal circle As FvCircle)
-            m_Circle = New FvCircle With {.x = circle.x, .y = circle.y, .radius = circle.radius}
+            m_Circle.CopyFrom(circle)
         End Sub
 
         Public Sub GetCircle(ByVal circle As FvCircle)
-            circle.x = m_Circle.x
-            circle.y = m_Circle.y
-            circle.radius = m_Circle.radius
+            circle.CopyFrom(m_Circle)
         End Sub
 
         ' Exit code 1 for OK with three numbers and a radius above 0, else 0 and the circle is kept.

@@ -17,6 +17,12 @@ Namespace FVDATASLib
         Public x As Double
         Public y As Double
         Public radius As Double
+
+        Friend Sub CopyFrom(ByVal circle As FvCircle)
+            x = circle.x
+            y = circle.y
+            radius = circle.radius
+        End Sub
     End Class
 
     Public Class FvPointGroup

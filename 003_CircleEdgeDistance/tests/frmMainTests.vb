@@ -75,7 +75,7 @@ Public Class frmMainTests
     End Sub
 
     <Fact>
-    Public Sub LoadImageResetsNonGrayAndReportsFailure()
+    Public Sub LoadImageDrawsGrayBmpResetsOtherAndReportsFailure()
         Dim strColour As String = IO.Path.GetTempFileName() & ".bmp"
         Dim strBroken As String = IO.Path.GetTempFileName() & ".bmp"
         Using bmp As New Bitmap(8, 8)
@@ -83,6 +83,9 @@ Public Class frmMainTests
         End Using
         IO.File.WriteAllText(strBroken, "BM")
         Using form As frmMain = StartMain(ConfFile)
+            ChooseFile(form.OpenFileDialog1, GrayBmp(Disc(100, 100, 50)))
+            Click(form.btnLoadImage)
+            Assert.Equal(Bright, Screen(form).GetPixel(100, 100).ToArgb())
             ChooseFile(form.OpenFileDialog1, strColour)
             Click(form.btnLoadImage)
             Assert.Equal({8, 0, 512, 480}, {form.AxFvxImage1.BitPerPixel, form.AxFvxImage1.ImageType, form.AxFvxImage1.ImageWidth, form.AxFvxImage1.ImageHeight})
