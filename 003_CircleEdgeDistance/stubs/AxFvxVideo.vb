@@ -30,10 +30,11 @@ Namespace AxFVXCOMVIDEOLib
 
         ' Makes the image 8-bit monochrome at the frame's size.
         Public Sub ChangeImageSize(ByVal ocxImage As Object)
-            ocxImage.BitPerPixel = 8
-            ocxImage.ImageType = FVXCOMIMAGELib.FVXIMAGE_IMAGE_TYPE.FVXIMAGE_TYPE_MONOCHROME
-            ocxImage.ImageWidth = m_Frame.ImageWidth
-            ocxImage.ImageHeight = m_Frame.ImageHeight
+            Dim image As AxFvxImage = ocxImage
+            image.BitPerPixel = 8
+            image.ImageType = FVXCOMIMAGELib.FVXIMAGE_IMAGE_TYPE.FVXIMAGE_TYPE_MONOCHROME
+            image.ImageWidth = m_Frame.ImageWidth
+            image.ImageHeight = m_Frame.ImageHeight
         End Sub
 
         Public Sub GrabSync(ByVal ocxImage As Object)
