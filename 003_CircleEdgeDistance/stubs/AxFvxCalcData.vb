@@ -33,11 +33,9 @@ Namespace AxFVXCOMCALCDATALib
             For intIteration = 1 To 100
                 Dim fitted As FvCircle = FitCircle(points, dblWeights)
                 If fitted Is Nothing Then Throw Failure(ERR_CANNOT_CALC)
-                If circle IsNot Nothing AndAlso Math.Abs(fitted.x - circle.x) + Math.Abs(fitted.y - circle.y) + Math.Abs(fitted.radius - circle.radius) < 0.000001 Then
-                    circle = fitted
-                    Exit For
-                End If
+                Dim blnSettled As Boolean = circle IsNot Nothing AndAlso Math.Abs(fitted.x - circle.x) + Math.Abs(fitted.y - circle.y) + Math.Abs(fitted.radius - circle.radius) < 0.000001
                 circle = fitted
+                If blnSettled Then Exit For
                 For i = 0 To intCount - 1
                     Dim dblResidual As Double = (Math.Sqrt((points(i).x - circle.x) ^ 2 + (points(i).y - circle.y) ^ 2) - circle.radius) / dblWeight
                     dblWeights(i) = If(Math.Abs(dblResidual) < 1, (1 - dblResidual ^ 2) ^ 2, 0)
