@@ -61,13 +61,11 @@ Friend Module Driver
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
-            IO.File.AppendAllText("/tmp/tick.log", dialog.GetType().Name & " " & dialog.Text & " m=" & dialog.Modal & " v=" & dialog.Visible & " a=" & m_Answered.Contains(dialog) & vbLf)
             If dialog.Modal AndAlso dialog.Visible AndAlso m_Answered.Add(dialog) Then
                 ' A file dialog's form comes back for its next use.
                 AddHandler dialog.VisibleChanged, Sub() m_Answered.Remove(dialog)
                 If dialog.GetType().Name = "MessageBoxForm" Then
                     Messages.Add(dialog.Text & ":" & Field(dialog, dialog.GetType(), "msgbox_text"))
-                    IO.File.AppendAllText("/tmp/tick.log", Messages.Last() & vbLf)
                     CType(Field(dialog, dialog.GetType(), "buttons"), Button())(0).PerformClick()
                 Else
                     Answers.Dequeue()(dialog)
