@@ -66,8 +66,11 @@ Public Class frmMain
                     ' ビデオ デバイスをオープンできません｡
                     MsgBox("キャプチャボードのオープンに失敗しました｡ ErrCode = " & errNumber.ToString & vbCrLf & _
                                 "画像ファイルのみの利用になります。", vbOKOnly + vbExclamation, "エラー")
-                    Exit Sub
+                    GoTo CreateDisplay
                 End Try
+
+                ' Set once the device is open, so that it is closed even when the first capture fails.
+                m_blnVideoOpened = True
 
                 'キャプチャーするイメージを変更
                 System.Threading.Thread.Sleep(350)
@@ -83,11 +86,8 @@ Public Class frmMain
                     ' ビデオが取込みができません｡
                     MsgBox("ビデオの取込に失敗しました｡ ErrCode = " & errNumber.ToString & vbCrLf & _
                                         "画像ファイルのみの利用になります。", vbOKOnly + vbExclamation, "エラー")
-                    Exit Sub
+                    GoTo CreateDisplay
                 End Try
-
-                ' Set only after both the device open and the first capture succeed.
-                m_blnVideoOpened = True
 
                 'キャプチャできる状態にする
                 btnGrab.Enabled = True
@@ -96,6 +96,7 @@ Public Class frmMain
             End
         End If
 
+CreateDisplay:
         'ディスプレイ生成
         AxFvxDisplayEx1.CreateDisplay()
         AxFvxDisplayEx1.DrawImage(AxFvxImage1.GetOcx)
@@ -131,8 +132,7 @@ Public Class frmMain
 
 
     Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        ' CloseDevice is called only when the flag shows the device was opened and the first
-        ' capture succeeded.
+        ' CloseDevice is called only when the flag shows the device was opened.
         If m_blnVideoOpened = True Then
             Call AxFvxVideo1.CloseDevice()
         End If

@@ -49,12 +49,10 @@ Public Class frmMainTests
         Using form As frmMain = StartMain(strConf)
             Assert.False(form.btnGrab.Enabled)
             Assert.Equal({"エラー:キャプチャボードのオープンに失敗しました｡ ErrCode = 3001" & vbCrLf & "画像ファイルのみの利用になります。"}, Messages)
+            Assert.Equal(Pink, Screen(form).GetPixel(290, 120).ToArgb())
             ChooseFile(form.OpenFileDialog1, GrayBmp(Disc(100, 100, 50)))
             Click(form.btnLoadImage)
             Assert.Equal(Bright, Screen(form).GetPixel(100, 100).ToArgb())
-            ' Load ended before the scan circle was set.
-            Click(form.btnExecute)
-            Assert.Equal("エラー:処理領域が指定されていません｡ (4013)", Messages.Last())
         End Using
     End Sub
 
