@@ -1,8 +1,6 @@
 Imports FVDATASLib
 
 Public Class frmMain
-    Const PI As Double = 3.14159265358979
-
     Private m_blnVideoOpened As Boolean
     Private m_strVideoConfFilePath As String
     Private m_EdgeScanCircle As New FvCircle
@@ -192,7 +190,7 @@ CreateDisplay:
             If AxFvxImage1.BitPerPixel <> 8 Or AxFvxImage1.ImageType <> FVXCOMIMAGELib.FVXIMAGE_IMAGE_TYPE.FVXIMAGE_TYPE_MONOCHROME Then
                 MsgBox("8bitグレイの画像ではありません", vbOKOnly, "error")
                 AxFvxImage1.BitPerPixel = 8
-                AxFvxImage1.ImageType = 0 ' FVXIMAGE_TYPE_MONOCHROME
+                AxFvxImage1.ImageType = FVXCOMIMAGELib.FVXIMAGE_IMAGE_TYPE.FVXIMAGE_TYPE_MONOCHROME
                 AxFvxImage1.ImageWidth = 512
                 AxFvxImage1.ImageHeight = 480
 
@@ -284,7 +282,7 @@ CreateDisplay:
 
         ' Angle between scan lines. For example, 50 lines give 2*PI/50 = 0.1257 rad, which is 7.2
         ' degrees.
-        dblStep = 2 * PI / AxFvxEdge1.LineNum
+        dblStep = 2 * Math.PI / AxFvxEdge1.LineNum
 
         For i = 0 To AxFvxEdge1.LineNum - 1
 
