@@ -52,7 +52,7 @@ namespace FVXCOMPAIREDGELib
         /// </summary>
         private void Init()
         {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP;
             // Guid(byte[]) reads the first three fields little-endian, so these sixteen bytes must
             // keep this exact order or FindConnectionPoint will ask for a different outgoing
             // interface than the one this provider serves.
@@ -60,7 +60,7 @@ namespace FVXCOMPAIREDGELib
             // A failing HRESULT from the container comes back as a COMException. Init then stops
             // here, leaving m_ConnectionPoint and m_aEventSinkHelpers null.
             m_ConnectionPointContainer.FindConnectionPoint(ref tmpGUID, out pCP);
-            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)pCP;
+            m_ConnectionPoint = pCP;
             // The sink list is created only after the lookup succeeds, so a null list means the
             // connection point was never found.
             m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -154,7 +154,7 @@ namespace FVXCOMPAIREDGELib
         /// </summary>
         private void Init()
         {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP;
             // This sixteen-byte GUID is unrelated to the one in the property-events provider. The
             // two event interfaces use separate connection points, so the arrays must not be
             // swapped.
@@ -162,7 +162,7 @@ namespace FVXCOMPAIREDGELib
             // Same failure rule as the property-events provider: a failing HRESULT throws here and
             // leaves both fields null.
             m_ConnectionPointContainer.FindConnectionPoint(ref tmpGUID, out pCP);
-            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)pCP;
+            m_ConnectionPoint = pCP;
             // The sink list is created only after a successful lookup.
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
